@@ -16,36 +16,36 @@ Partial Public Class Form1
     ''' sequence.
     ''' </summary>
     Public a1 As String
-    Public a As String
-    Public b As String
-    Public c As String
-    Public d As String
-    Public ee As String
-    Public ff As String
-    Public g As String
-    Public h As String
-    Public i As String
-    Public j As String
-    Public k As String
-    Public l As String
-    Public m As String
-    Public n As String
-    Public o As String
-    Public p As String
-    Public q As String
-    Public r As String
-    Public s As String
-    Public t As String
-    Public u As String
-    Public v As String
-    Public w As String
-    Public x As String
-    Public y As String
-    Public z As String
-    Public aa As String
-    Public bb As String
-    Public cc As String
-    Public dd As String
+    Public a As String = "1"
+    Public b As String = "2"
+    Public c As String = "3"
+    Public d As String = "4"
+    Public ee As String = "5"
+    Public ff As String = "6"
+    Public g As String = "7"
+    Public h As String = "8"
+    Public i As String = "9"
+    Public j As String = "10"
+    Public k As String = "11"
+    Public l As String = "12"
+    Public m As String = "13"
+    Public n As String = "14"
+    Public o As String = "15"
+    Public p As String = "16"
+    Public q As String = "17"
+    Public r As String = "18"
+    Public s As String = "19"
+    Public t As String = "20"
+    Public u As String = "21"
+    Public v As String = "22"
+    Public w As String = "23"
+    Public x As String = "24"
+    Public y As String = "25"
+    Public z As String = "26"
+    Public aa As String = "27"
+    Public bb As String = "28"
+    Public cc As String = "29"
+    Public dd As String = "30"
     
 
     ''' <summary>
