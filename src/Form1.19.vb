@@ -6,7 +6,7 @@ Partial Public Class Form1
     ''' Button handler that charges one opening against the trial allowance shared with
     ''' Button35_Click, then opens setacc, or the ordering form once the allowance is spent.
     ''' </summary>
-    Private Sub Button41_Click(ByVal sender As System.Object, ByVal e As System.EventArgs)
+    Private Sub Button41_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles Button41.Click
 
         Dim joystick As New setacc
         Dim winver As RegistryKey
@@ -156,7 +156,7 @@ Partial Public Class Form1
     ''' Same ladder as Button41_Click, reading and writing the same geb1 value, so opens from either
     ''' button use up one shared allowance. A change here must be mirrored there.
     ''' </summary>
-    Private Sub Button35_Click(ByVal sender As System.Object, ByVal e As System.EventArgs)
+    Private Sub Button35_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles Button35.Click
         ' This variable is declared as type joystick, whereas Button41_Click gives its variable of
         ' the same name the type setacc.
         Dim joystick As New joystick

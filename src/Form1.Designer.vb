@@ -29,10 +29,12 @@ Partial Class Form1
     Friend WithEvents Button11 As System.Windows.Forms.Button
     Friend WithEvents Button31 As System.Windows.Forms.Button
     Friend WithEvents Button33 As System.Windows.Forms.Button
+    Friend WithEvents Button35 As System.Windows.Forms.Button
     Friend WithEvents Button36 As System.Windows.Forms.Button
     Friend WithEvents Button37 As System.Windows.Forms.Button
     Friend WithEvents Button38 As System.Windows.Forms.Button
     Friend WithEvents Button39 As System.Windows.Forms.Button
+    Friend WithEvents Button41 As System.Windows.Forms.Button
     Friend WithEvents Button42 As System.Windows.Forms.Button
     Friend WithEvents Button43 As System.Windows.Forms.Button
     Friend WithEvents Button44 As System.Windows.Forms.Button
@@ -79,10 +81,12 @@ Partial Class Form1
         Me.Button11 = New System.Windows.Forms.Button()
         Me.Button31 = New System.Windows.Forms.Button()
         Me.Button33 = New System.Windows.Forms.Button()
+        Me.Button35 = New System.Windows.Forms.Button()
         Me.Button36 = New System.Windows.Forms.Button()
         Me.Button37 = New System.Windows.Forms.Button()
         Me.Button38 = New System.Windows.Forms.Button()
         Me.Button39 = New System.Windows.Forms.Button()
+        Me.Button41 = New System.Windows.Forms.Button()
         Me.Button42 = New System.Windows.Forms.Button()
         Me.Button43 = New System.Windows.Forms.Button()
         Me.Button44 = New System.Windows.Forms.Button()
@@ -217,220 +221,236 @@ Partial Class Form1
         Me.Button33.TabIndex = 12
         Me.Button33.Text = "Display"
         '
+        'Button35
+        '
+        Me.Button35.Location = New System.Drawing.Point(172, 96)
+        Me.Button35.Name = "Button35"
+        Me.Button35.Size = New System.Drawing.Size(150, 32)
+        Me.Button35.TabIndex = 13
+        Me.Button35.Text = "Joystick"
+        '
         'Button36
         '
-        Me.Button36.Location = New System.Drawing.Point(172, 96)
+        Me.Button36.Location = New System.Drawing.Point(332, 96)
         Me.Button36.Name = "Button36"
         Me.Button36.Size = New System.Drawing.Size(150, 32)
-        Me.Button36.TabIndex = 13
+        Me.Button36.TabIndex = 14
         Me.Button36.Text = "Check Disk"
         '
         'Button37
         '
-        Me.Button37.Location = New System.Drawing.Point(332, 96)
+        Me.Button37.Location = New System.Drawing.Point(492, 96)
         Me.Button37.Name = "Button37"
         Me.Button37.Size = New System.Drawing.Size(150, 32)
-        Me.Button37.TabIndex = 14
+        Me.Button37.TabIndex = 15
         Me.Button37.Text = "Computer Name"
         '
         'Button38
         '
-        Me.Button38.Location = New System.Drawing.Point(492, 96)
+        Me.Button38.Location = New System.Drawing.Point(652, 96)
         Me.Button38.Name = "Button38"
         Me.Button38.Size = New System.Drawing.Size(150, 32)
-        Me.Button38.TabIndex = 15
+        Me.Button38.TabIndex = 16
         Me.Button38.Text = "Music"
         '
         'Button39
         '
-        Me.Button39.Location = New System.Drawing.Point(652, 96)
+        Me.Button39.Location = New System.Drawing.Point(812, 96)
         Me.Button39.Name = "Button39"
         Me.Button39.Size = New System.Drawing.Size(150, 32)
-        Me.Button39.TabIndex = 16
+        Me.Button39.TabIndex = 17
         Me.Button39.Text = "Remove Programs"
+        '
+        'Button41
+        '
+        Me.Button41.Location = New System.Drawing.Point(12, 138)
+        Me.Button41.Name = "Button41"
+        Me.Button41.Size = New System.Drawing.Size(150, 32)
+        Me.Button41.TabIndex = 18
+        Me.Button41.Text = "Accessibility"
         '
         'Button42
         '
-        Me.Button42.Location = New System.Drawing.Point(812, 96)
+        Me.Button42.Location = New System.Drawing.Point(172, 138)
         Me.Button42.Name = "Button42"
         Me.Button42.Size = New System.Drawing.Size(150, 32)
-        Me.Button42.TabIndex = 17
+        Me.Button42.TabIndex = 19
         Me.Button42.Text = "E-mail"
         '
         'Button43
         '
-        Me.Button43.Location = New System.Drawing.Point(12, 138)
+        Me.Button43.Location = New System.Drawing.Point(332, 138)
         Me.Button43.Name = "Button43"
         Me.Button43.Size = New System.Drawing.Size(150, 32)
-        Me.Button43.TabIndex = 18
+        Me.Button43.TabIndex = 20
         Me.Button43.Text = "Network"
         '
         'Button44
         '
-        Me.Button44.Location = New System.Drawing.Point(172, 138)
+        Me.Button44.Location = New System.Drawing.Point(492, 138)
         Me.Button44.Name = "Button44"
         Me.Button44.Size = New System.Drawing.Size(150, 32)
-        Me.Button44.TabIndex = 19
+        Me.Button44.TabIndex = 21
         Me.Button44.Text = "Background"
         '
         'Button45
         '
-        Me.Button45.Location = New System.Drawing.Point(332, 138)
+        Me.Button45.Location = New System.Drawing.Point(652, 138)
         Me.Button45.Name = "Button45"
         Me.Button45.Size = New System.Drawing.Size(150, 32)
-        Me.Button45.TabIndex = 20
+        Me.Button45.TabIndex = 22
         Me.Button45.Text = "Font Size"
         '
         'Button46
         '
-        Me.Button46.Location = New System.Drawing.Point(492, 138)
+        Me.Button46.Location = New System.Drawing.Point(812, 138)
         Me.Button46.Name = "Button46"
         Me.Button46.Size = New System.Drawing.Size(150, 32)
-        Me.Button46.TabIndex = 21
+        Me.Button46.TabIndex = 23
         Me.Button46.Text = "Screen Size"
         '
         'Button47
         '
-        Me.Button47.Location = New System.Drawing.Point(652, 138)
+        Me.Button47.Location = New System.Drawing.Point(12, 180)
         Me.Button47.Name = "Button47"
         Me.Button47.Size = New System.Drawing.Size(150, 32)
-        Me.Button47.TabIndex = 22
+        Me.Button47.TabIndex = 24
         Me.Button47.Text = "Clock"
         '
         'Button48
         '
-        Me.Button48.Location = New System.Drawing.Point(812, 138)
+        Me.Button48.Location = New System.Drawing.Point(172, 180)
         Me.Button48.Name = "Button48"
         Me.Button48.Size = New System.Drawing.Size(150, 32)
-        Me.Button48.TabIndex = 23
+        Me.Button48.TabIndex = 25
         Me.Button48.Text = "Color Scheme"
         '
         'Button49
         '
-        Me.Button49.Location = New System.Drawing.Point(12, 180)
+        Me.Button49.Location = New System.Drawing.Point(332, 180)
         Me.Button49.Name = "Button49"
         Me.Button49.Size = New System.Drawing.Size(150, 32)
-        Me.Button49.TabIndex = 24
+        Me.Button49.TabIndex = 26
         Me.Button49.Text = "Disk Cleanup"
         '
         'Button50
         '
-        Me.Button50.Location = New System.Drawing.Point(172, 180)
+        Me.Button50.Location = New System.Drawing.Point(492, 180)
         Me.Button50.Name = "Button50"
         Me.Button50.Size = New System.Drawing.Size(150, 32)
-        Me.Button50.TabIndex = 25
+        Me.Button50.TabIndex = 27
         Me.Button50.Text = "Sleep"
         '
         'Button56
         '
-        Me.Button56.Location = New System.Drawing.Point(332, 180)
+        Me.Button56.Location = New System.Drawing.Point(652, 180)
         Me.Button56.Name = "Button56"
         Me.Button56.Size = New System.Drawing.Size(150, 32)
-        Me.Button56.TabIndex = 26
+        Me.Button56.TabIndex = 28
         Me.Button56.Text = "Language"
         '
         'Button57
         '
-        Me.Button57.Location = New System.Drawing.Point(492, 180)
+        Me.Button57.Location = New System.Drawing.Point(812, 180)
         Me.Button57.Name = "Button57"
         Me.Button57.Size = New System.Drawing.Size(150, 32)
-        Me.Button57.TabIndex = 27
+        Me.Button57.TabIndex = 29
         Me.Button57.Text = "Mouse"
         '
         'Button58
         '
-        Me.Button58.Location = New System.Drawing.Point(652, 180)
+        Me.Button58.Location = New System.Drawing.Point(12, 222)
         Me.Button58.Name = "Button58"
         Me.Button58.Size = New System.Drawing.Size(150, 32)
-        Me.Button58.TabIndex = 28
+        Me.Button58.TabIndex = 30
         Me.Button58.Text = "Firewall"
         '
         'Button75
         '
-        Me.Button75.Location = New System.Drawing.Point(812, 180)
+        Me.Button75.Location = New System.Drawing.Point(172, 222)
         Me.Button75.Name = "Button75"
         Me.Button75.Size = New System.Drawing.Size(150, 32)
-        Me.Button75.TabIndex = 29
+        Me.Button75.TabIndex = 31
         Me.Button75.Text = "Windows Tour"
         '
         'Button76
         '
-        Me.Button76.Location = New System.Drawing.Point(12, 222)
+        Me.Button76.Location = New System.Drawing.Point(332, 222)
         Me.Button76.Name = "Button76"
         Me.Button76.Size = New System.Drawing.Size(150, 32)
-        Me.Button76.TabIndex = 30
+        Me.Button76.TabIndex = 32
         Me.Button76.Text = "Internet Security"
         '
         'Button77
         '
-        Me.Button77.Location = New System.Drawing.Point(172, 222)
+        Me.Button77.Location = New System.Drawing.Point(492, 222)
         Me.Button77.Name = "Button77"
         Me.Button77.Size = New System.Drawing.Size(150, 32)
-        Me.Button77.TabIndex = 31
+        Me.Button77.TabIndex = 33
         Me.Button77.Text = "System Security"
         '
         'Button78
         '
-        Me.Button78.Location = New System.Drawing.Point(332, 222)
+        Me.Button78.Location = New System.Drawing.Point(652, 222)
         Me.Button78.Name = "Button78"
         Me.Button78.Size = New System.Drawing.Size(150, 32)
-        Me.Button78.TabIndex = 32
+        Me.Button78.TabIndex = 34
         Me.Button78.Text = "Calculator"
         '
         'Button79
         '
-        Me.Button79.Location = New System.Drawing.Point(492, 222)
+        Me.Button79.Location = New System.Drawing.Point(812, 222)
         Me.Button79.Name = "Button79"
         Me.Button79.Size = New System.Drawing.Size(150, 32)
-        Me.Button79.TabIndex = 33
+        Me.Button79.TabIndex = 35
         Me.Button79.Text = "History"
         '
         'Button80
         '
-        Me.Button80.Location = New System.Drawing.Point(652, 222)
+        Me.Button80.Location = New System.Drawing.Point(12, 264)
         Me.Button80.Name = "Button80"
         Me.Button80.Size = New System.Drawing.Size(150, 32)
-        Me.Button80.TabIndex = 34
+        Me.Button80.TabIndex = 36
         Me.Button80.Text = "Sound"
         '
         'Button96
         '
-        Me.Button96.Location = New System.Drawing.Point(812, 222)
+        Me.Button96.Location = New System.Drawing.Point(172, 264)
         Me.Button96.Name = "Button96"
         Me.Button96.Size = New System.Drawing.Size(150, 32)
-        Me.Button96.TabIndex = 35
+        Me.Button96.TabIndex = 37
         Me.Button96.Text = "Fonts"
         '
         'Button97
         '
-        Me.Button97.Location = New System.Drawing.Point(12, 264)
+        Me.Button97.Location = New System.Drawing.Point(332, 264)
         Me.Button97.Name = "Button97"
         Me.Button97.Size = New System.Drawing.Size(150, 32)
-        Me.Button97.TabIndex = 36
+        Me.Button97.TabIndex = 38
         Me.Button97.Text = "Home Page"
         '
         'Button98
         '
-        Me.Button98.Location = New System.Drawing.Point(172, 264)
+        Me.Button98.Location = New System.Drawing.Point(492, 264)
         Me.Button98.Name = "Button98"
         Me.Button98.Size = New System.Drawing.Size(150, 32)
-        Me.Button98.TabIndex = 37
+        Me.Button98.TabIndex = 39
         Me.Button98.Text = "Password"
         '
         'Button99
         '
-        Me.Button99.Location = New System.Drawing.Point(332, 264)
+        Me.Button99.Location = New System.Drawing.Point(652, 264)
         Me.Button99.Name = "Button99"
         Me.Button99.Size = New System.Drawing.Size(150, 32)
-        Me.Button99.TabIndex = 38
+        Me.Button99.TabIndex = 40
         Me.Button99.Text = "Defragment"
         '
         'Button74
         '
-        Me.Button74.Location = New System.Drawing.Point(492, 264)
+        Me.Button74.Location = New System.Drawing.Point(812, 264)
         Me.Button74.Name = "Button74"
         Me.Button74.Size = New System.Drawing.Size(150, 32)
-        Me.Button74.TabIndex = 39
+        Me.Button74.TabIndex = 41
         Me.Button74.Text = "Exit"
         '
         'Label1
@@ -440,7 +460,7 @@ Partial Class Form1
         Me.Label1.Location = New System.Drawing.Point(12, 312)
         Me.Label1.Name = "Label1"
         Me.Label1.Size = New System.Drawing.Size(310, 20)
-        Me.Label1.TabIndex = 40
+        Me.Label1.TabIndex = 42
         Me.Label1.Text = "Order the full version of Geek In A Box"
         '
         'NotifyIcon1
@@ -479,10 +499,12 @@ Partial Class Form1
         Me.Controls.Add(Me.Button11)
         Me.Controls.Add(Me.Button31)
         Me.Controls.Add(Me.Button33)
+        Me.Controls.Add(Me.Button35)
         Me.Controls.Add(Me.Button36)
         Me.Controls.Add(Me.Button37)
         Me.Controls.Add(Me.Button38)
         Me.Controls.Add(Me.Button39)
+        Me.Controls.Add(Me.Button41)
         Me.Controls.Add(Me.Button42)
         Me.Controls.Add(Me.Button43)
         Me.Controls.Add(Me.Button44)
