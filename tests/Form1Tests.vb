@@ -13,8 +13,8 @@ Public Class Form1Tests
         {"Button4", GetType(screensave)}, {"Button5", GetType(volume)}, {"Button6", GetType(pinball)},
         {"Button7", GetType(hearts)}, {"Button8", GetType(mine)}, {"Button9", GetType(solitare)},
         {"Button10", GetType(spider)}, {"Button11", GetType(internet)}, {"Button31", GetType(pow)},
-        {"Button33", GetType(display)}, {"Button36", GetType(chkdsk)}, {"Button37", GetType(name)},
-        {"Button38", GetType(music)}, {"Button39", GetType(rempro)}, {"Button42", GetType(email)},
+        {"Button33", GetType(display)}, {"Button35", GetType(joystick)}, {"Button36", GetType(chkdsk)}, {"Button37", GetType(name)},
+        {"Button38", GetType(music)}, {"Button39", GetType(rempro)}, {"Button41", GetType(setacc)}, {"Button42", GetType(email)},
         {"Button43", GetType(network)}, {"Button44", GetType(Background)}, {"Button45", GetType(fontsize)},
         {"Button46", GetType(screensize)}, {"Button47", GetType(clock)}, {"Button48", GetType(colsch)},
         {"Button49", GetType(diskclean)}, {"Button50", GetType(sleep)}, {"Button56", GetType(language)},
@@ -143,6 +143,23 @@ Public Class Form1Tests
         Assert.NotNull(Shown(GetType(order2)))
         Assert.False(f.Visible)
         Assert.Equal(f.c, Count())
+    End Sub
+
+    <Fact>
+    Public Sub OrderScreenLeadsToRegistrationAndTheAgreementAndBack()
+        Dim f = Start()
+        RaiseClick(f.Label1)
+        Dim orderScreen = CType(Shown(GetType(order2)), order2)
+        orderScreen.Button1.PerformClick()
+        Assert.False(orderScreen.Visible)
+        Dim registration = CType(Shown(GetType(serial)), serial)
+        registration.Button1.PerformClick()
+        Assert.False(registration.Visible)
+        Dim agreement = CType(Shown(GetType(useagree)), useagree)
+        Assert.NotNull(agreement.PictureBox1.Image)
+        agreement.Button1.PerformClick()
+        Assert.False(agreement.Visible)
+        Assert.NotNull(Shown(GetType(serial)))
     End Sub
 
     <Fact>
