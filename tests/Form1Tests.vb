@@ -111,8 +111,9 @@ Public Class Form1Tests
         WaitFor(Function() Not f.Visible)
         Assert.False(f.Visible)
         Assert.True(f.NotifyIcon1.Visible)
-        ' Mono shows a window hidden while minimised minimised again, so each restore below starts
-        ' from a window that was hidden to the tray in its normal state.
+        ' Minimised from code rather than through the window manager, as a user does, a window comes
+        ' back minimised under Mono when next shown, so each restore below starts from a window
+        ' hidden to the tray in its normal state.
         For Each restore As Action In {Sub() RaiseClick(f.NotifyIcon1), Sub() f.MenuItem1.PerformClick()}
             f = Start()
             f.Hide()
