@@ -13,15 +13,16 @@ Public Class Form1Tests
         {"Button4", GetType(screensave)}, {"Button5", GetType(volume)}, {"Button6", GetType(pinball)},
         {"Button7", GetType(hearts)}, {"Button8", GetType(mine)}, {"Button9", GetType(solitare)},
         {"Button10", GetType(spider)}, {"Button11", GetType(internet)}, {"Button31", GetType(pow)},
-        {"Button33", GetType(display)}, {"Button35", GetType(joystick)}, {"Button36", GetType(chkdsk)}, {"Button37", GetType(name)},
-        {"Button38", GetType(music)}, {"Button39", GetType(rempro)}, {"Button41", GetType(setacc)}, {"Button42", GetType(email)},
-        {"Button43", GetType(network)}, {"Button44", GetType(Background)}, {"Button45", GetType(fontsize)},
-        {"Button46", GetType(screensize)}, {"Button47", GetType(clock)}, {"Button48", GetType(colsch)},
-        {"Button49", GetType(diskclean)}, {"Button50", GetType(sleep)}, {"Button56", GetType(language)},
-        {"Button57", GetType(mouse)}, {"Button58", GetType(firewall)}, {"Button75", GetType(tour)},
-        {"Button76", GetType(isec)}, {"Button77", GetType(sysec)}, {"Button78", GetType(cal)},
-        {"Button79", GetType(history)}, {"Button80", GetType(sound)}, {"Button96", GetType(font)},
-        {"Button97", GetType(homepage)}, {"Button98", GetType(password)}, {"Button99", GetType(defrag)}}
+        {"Button33", GetType(display)}, {"Button35", GetType(joystick)}, {"Button36", GetType(chkdsk)},
+        {"Button37", GetType(name)}, {"Button38", GetType(music)}, {"Button39", GetType(rempro)},
+        {"Button41", GetType(setacc)}, {"Button42", GetType(email)}, {"Button43", GetType(network)},
+        {"Button44", GetType(Background)}, {"Button45", GetType(fontsize)}, {"Button46", GetType(screensize)},
+        {"Button47", GetType(clock)}, {"Button48", GetType(colsch)}, {"Button49", GetType(diskclean)},
+        {"Button50", GetType(sleep)}, {"Button56", GetType(language)}, {"Button57", GetType(mouse)},
+        {"Button58", GetType(firewall)}, {"Button75", GetType(tour)}, {"Button76", GetType(isec)},
+        {"Button77", GetType(sysec)}, {"Button78", GetType(cal)}, {"Button79", GetType(history)},
+        {"Button80", GetType(sound)}, {"Button96", GetType(font)}, {"Button97", GetType(homepage)},
+        {"Button98", GetType(password)}, {"Button99", GetType(defrag)}}
 
     Public Sub New()
         SetArchitecture("x86")
