@@ -80,6 +80,7 @@ Partial Class useagree
         '
         'ListBox1
         '
+        Me.ListBox1.BackColor = System.Drawing.SystemColors.Window
         Me.ListBox1.HorizontalScrollbar = True
         Me.ListBox1.Items.AddRange(New Object() {"PLEASE READ THIS END USER LISCENSE AGREEMENT AND DISCLAIMER OF LIABILITY CAREFULLY BEFORE INSTALLING THE GEEK IN A BOX. IF YOU DO NOT AGREE WITH THIS END USER LISCENSE AGREEMENT OR DISCLAIMER OF LIABILITY, THEN DO NOT USE OR COMPLETE THE INSTALLATION OF THE GEEK IN A BOX.", "END USER LISCENSE AGREEMENT", "TERMS AND CONDITIONS", "The parties, intending to be legally bound, agree as follows:", "1.0. TERMS AND CONDITIONS OF USE OF THE SOFTWARE PRODUCT (GEEK IN A BOX)", "1.1. This End User License Agreement for the Software Product (Geek in a box) is a legal agree" & _
         "ment between you and. By installing and using this Software Product (Geek in a box)" & _
@@ -194,6 +195,7 @@ Partial Class useagree
         'useagree
         '
         Me.AutoScaleBaseSize = New System.Drawing.Size(5, 13)
+        Me.AutoScaleMode = System.Windows.Forms.AutoScaleMode.None
         Me.BackColor = System.Drawing.SystemColors.ControlText
         Me.ClientSize = New System.Drawing.Size(804, 578)
         Me.Controls.Add(Me.PictureBox4)
