@@ -198,9 +198,9 @@ Partial Public Class Form1
         architect = "amd64"
         architect2 = "x86"
 
-        ' Only "amd64" and "x86" are handled. Any other or missing value runs neither branch, so
-        ' the title keeps its default and the counter is not read.
-        Select Case RetVal
+        ' Only "amd64" and "x86" are handled, in any case, as Windows stores "AMD64". Any other or
+        ' missing value runs neither branch, so the title keeps its default and the counter is not read.
+        Select Case LCase(RetVal)
 
             Case architect
                 ' MessageBox.Show blocks, so the exit happens only after the user dismisses the

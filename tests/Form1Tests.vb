@@ -33,6 +33,8 @@ Public Class Form1Tests
         For Each open As Form In Application.OpenForms.Cast(Of Form)().ToList()
             open.Dispose()
         Next
+        ' Takes up the quit message that an Application.Exit leaves, which would end the next modal loop.
+        Application.DoEvents()
     End Sub
 
     ''' <summary>Writes through the same path as Form1_Load, as Mono keeps one cache per path.</summary>
@@ -188,9 +190,9 @@ Public Class Form1Tests
         Assert.Equal("tampered", Count())
     End Sub
 
-    <Fact>
-    Public Sub SixtyFourBitHostEndsTheProgramWithoutReadingTheCount()
-        SetArchitecture("amd64")
+    <Theory, InlineData("amd64"), InlineData("AMD64")>
+    Public Sub SixtyFourBitHostEndsTheProgramWithoutReadingTheCount(ByVal architecture As String)
+        SetArchitecture(architecture)
         Dim f As New Form1()
         Dim reason As CloseReason = CloseReason.None
         AddHandler f.FormClosing, Sub(sender, e) reason = e.CloseReason
