@@ -158,7 +158,6 @@ Partial Public Class Form1
     ''' This restores this instance and hides the tray icon while the window is visible.
     ''' </summary>
     Private Sub NotifyIcon1_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles NotifyIcon1.Click
-        Dim f As New Form1()
         NotifyIcon1.Visible = False
         Me.Show()
         Me.WindowState = FormWindowState.Maximized
@@ -167,7 +166,6 @@ Partial Public Class Form1
     ''' The tray menu entry does the same as clicking the icon.
     ''' </summary>
     Private Sub MenuItem1_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles MenuItem1.Click
-        Dim f As New Form1()
         NotifyIcon1.Visible = False
         Me.Show()
         Me.WindowState = FormWindowState.Maximized
