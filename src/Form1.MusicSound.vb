@@ -12,7 +12,6 @@ Partial Public Class Form1
 
     Inherits System.Windows.Forms.Form
 
-#Region " Windows Form Designer generated code "
 
 
     ''' <summary>
@@ -376,6 +375,5 @@ Partial Public Class Form1
 
 
     End Sub
-#End Region
 
 End Class
